@@ -460,7 +460,11 @@ Public Class MainF
                 DFCU.SpalshScrn.BTN_RETRY.Show()
 
             Else
-
+                DFCU.GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Error
+                DFCU.GL_PROGRESSBAR.Value = 100
+                DFCU.GL_PROGRESSTEXT.Text = "No FI6000 Found"
+                DFCU.SpalshScrn.BTN_CONT.Show()
+                DFCU.SpalshScrn.BTN_RETRY.Show()
             End If
         End If
 
