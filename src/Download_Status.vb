@@ -1,6 +1,7 @@
 Public Class Download_Status
     Sub New(ByVal D_TITLE As String)
         InitializeComponent()
+        Me.Text = D_TITLE
     End Sub
     Dim CX_A As [Action]
     Private Sub Download_Status_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

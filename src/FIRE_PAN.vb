@@ -19,6 +19,8 @@ Public Class F_DFCU
 	Dim DFCU_CMD_TYPE As DFCU_COMMANDS = DFCU_COMMANDS.DFCU_NULL
 	Dim DFCU_DATALEN As Integer = 0
 	Dim DFCU_DataStream As MemoryStream
+	' Taken on the thread that makes this object, the main window's; replies arrive on a pool thread.
+	Dim MAIN_WINDOW As MainF = MainF
 	Public Sub New(portname As String)
 		STE_PORT_NAME = portname
 		STE_SERIALPORT = New SerialInterface(portname, AddressOf OnData)
@@ -163,7 +165,7 @@ Public Class F_DFCU
 					Next
 					' The window is updated only once the firmware tag is read, so it must come
 					' last.
-					MainF.UI_Update_Settings(STG, STE_PORT_NAME)
+					MAIN_WINDOW.Invoke(Sub() MAIN_WINDOW.UI_Update_Settings(STG, STE_PORT_NAME))
 					Return
 			End Select
 		End While

@@ -150,6 +150,9 @@ Public Class MainF
                 ch_data.Add(AscW("T")) 'Tasks
                 ch_data.Add(TASK_COUNTS)
                 For T_ptr = 0 To TASK_COUNTS - 1
+                    Dim TASK_X As task_row = TASK_PANEL.Controls.Item(T_ptr)
+                    ch_data.Add(AscW("#"))
+                    ch_data.AddRange(TASK_X.Get_DATA)
                 Next
             Else
 
@@ -170,12 +173,8 @@ Public Class MainF
     Dim restart As Boolean = False
     Public DragDropData As Object = Nothing
     Dim DTO As New Stopwatch
-    Public Sub Unpack_Configuration()
-        Dim FOPEN As New OpenFileDialog
-        FOPEN.Filter = "Fireman Interface Configuration|*.cfg"
-        If FOPEN.ShowDialog <> DialogResult.OK Then Exit Sub
-
-        Dim CFG_STRM As New FileStream(FOPEN.FileName, FileMode.Open)
+    Public Sub Unpack_Configuration(Filename As String)
+        Dim CFG_STRM As New FileStream(Filename, FileMode.Open)
         Dim ch_index As Integer = 0
 
 
@@ -185,6 +184,7 @@ Public Class MainF
         If Not hdr_cmp.SequenceEqual(FI_CFG_HEADER) Then
             Dim ers As Integer = 9
         Else
+            TASK_PANEL.Controls.Clear()
             TASK_COUNTS = 0
 
             Dim TSK_HEADER As Integer = AscW("#")
@@ -197,10 +197,8 @@ Public Class MainF
                     For ptr = 0 To Task_Cont - 1
                         If CFG_STRM.ReadByte() = TSK_HEADER Then
                             Dim tbuff(7) As Byte
-                            ' This read moves the stream past the 8-byte task body that follows
-                            ' the "#" marker.
                             CFG_STRM.Read(tbuff, 0, 8)
-                            TASK_COUNTS += 1
+                            Add_TASK_(tbuff)
 
                         End If
                     Next
@@ -250,7 +248,10 @@ Public Class MainF
     End Sub
 
     Private Sub ButtonX5_Click(sender As Object, e As EventArgs) Handles ButtonX5.Click
-        Unpack_Configuration()
+        Dim FOPEN As New OpenFileDialog
+        FOPEN.Filter = "Fireman Interface Configuration|*.cfg"
+        If FOPEN.ShowDialog <> DialogResult.OK Then Exit Sub
+        Unpack_Configuration(FOPEN.FileName)
     End Sub
     Private Sub ButtonX3_Click(sender As Object, e As EventArgs) Handles ButtonX3.Click
         My.Forms.save.ShowDialog()
@@ -264,36 +265,40 @@ Public Class MainF
         BTN_UPDATE.Visible = False
         FW_FILE = ""
 
-        If FOPEN.ShowDialog = DialogResult.OK Then
-            FW_FILE = FOPEN.FileName
-            Dim FI_APPBIN As New FileStream(FOPEN.FileName, FileMode.Open)
-            FUW_UPDATEVER.Text = ""
+        If FOPEN.ShowDialog = DialogResult.OK Then Select_Firmware(FOPEN.FileName)
+    End Sub
+    ''' <summary>
+    ''' Shows the version that an .appbin carries after its "_V" marker and reveals Update.
+    ''' </summary>
+    Public Sub Select_Firmware(FileName As String)
+        FW_FILE = FileName
+        Dim FI_APPBIN As New FileStream(FileName, FileMode.Open)
+        FUW_UPDATEVER.Text = ""
 
-            Dim tdr(10) As Byte
-            While FI_APPBIN.Position < FI_APPBIN.Length
-                ' This scans for "_" followed by "V" and takes the next five bytes as the version
-                ' text. A file with no "_" before its last byte is rejected.
-                While Not FI_APPBIN.ReadByte = Asc("_")
-                    If FI_APPBIN.Position >= (FI_APPBIN.Length - 1) Then
-                        MsgBox("Invalid Firmware Image !", MsgBoxStyle.Exclamation)
-                        BTN_UPDATE.Visible = False
-                        FW_FILE = ""
-                        FI_APPBIN.Dispose()
-                        Return
+        Dim tdr(10) As Byte
+        While FI_APPBIN.Position < FI_APPBIN.Length
+            ' This scans for "_" followed by "V" and takes the next five bytes as the version
+            ' text. A file with no "_" before its last byte is rejected.
+            While Not FI_APPBIN.ReadByte = Asc("_")
+                If FI_APPBIN.Position >= (FI_APPBIN.Length - 1) Then
+                    MsgBox("Invalid Firmware Image !", MsgBoxStyle.Exclamation)
+                    BTN_UPDATE.Visible = False
+                    FW_FILE = ""
+                    FI_APPBIN.Dispose()
+                    Return
 
-                    End If
-                End While
-                If FI_APPBIN.ReadByte = Asc("V"c) Then
-                    Dim fbuff(5) As Byte
-                    FI_APPBIN.Read(fbuff, 0, 5)
-                    FUW_UPDATEVER.Text = "V" & System.Text.Encoding.ASCII.GetChars(fbuff)
-                    Exit While
                 End If
-
             End While
-            FI_APPBIN.Dispose()
-            BTN_UPDATE.Visible = True
-        End If
+            If FI_APPBIN.ReadByte = Asc("V"c) Then
+                Dim fbuff(5) As Byte
+                FI_APPBIN.Read(fbuff, 0, 5)
+                FUW_UPDATEVER.Text = "V" & System.Text.Encoding.ASCII.GetChars(fbuff)
+                Exit While
+            End If
+
+        End While
+        FI_APPBIN.Dispose()
+        BTN_UPDATE.Visible = True
     End Sub
     Sub TME_ENABLE()
 

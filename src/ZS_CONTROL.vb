@@ -15,8 +15,9 @@ Public Class ZS_CONTROL
 
         ZS_DATA(1) = 2 'CHANGE TO PC Control!
 
-        VAL_ADDRESS.Value = ZS_DATA(VAL_ADDRESS.Tag)
-        VAL_PRIORITY.Value = ZS_DATA(VAL_PRIORITY.Tag)
+        ' Address and priority are kept zero-based and shown one-based, as the handler stores them.
+        VAL_ADDRESS.Value = ZS_DATA(VAL_ADDRESS.Tag) + 1
+        VAL_PRIORITY.Value = ZS_DATA(VAL_PRIORITY.Tag) + 1
         VAL_TRIGSTATE.Value = ZS_DATA(VAL_TRIGSTATE.Tag)
         ' A set number of 0 means All Call; any other value picks that set.
         If ZS_DATA(Set_NO.Tag) = 0 Then

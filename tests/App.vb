@@ -1,0 +1,115 @@
+Imports System.IO
+Imports System.Threading
+
+' DFCU is one shared module and the program has one main window: the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once, as its Sub Main does, on a thread of its own whose message loop keeps
+''' running, and runs the tests' steps on that thread, where MainF's default instance lives.
+''' </summary>
+Public Module App
+    Private Window As MainF
+
+    Public Function Main() As MainF
+        If Window Is Nothing Then
+            Dim UiThread As New Thread(Sub()
+                                           Window = Global.FiremanInterface.My.MyProject.Forms.MainF
+                                           Program.Main()
+                                       End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+            WaitFor(Function() Window IsNot Nothing AndAlso Window.IsHandleCreated)
+            ' The start ends when the splash closes, or shows Continue.
+            WaitFor(Function(f) DFCU.SpalshScrn IsNot Nothing AndAlso (DFCU.SpalshScrn.IsDisposed OrElse DFCU.SpalshScrn.BTN_CONT.Visible), 60)
+        End If
+        Return Window
+    End Function
+
+    Public Sub Ui(action As Action(Of MainF))
+        Main()
+        Window.Invoke(action, Window)
+    End Sub
+
+    Public Function Ui(Of T)(action As Func(Of MainF, T)) As T
+        Main()
+        Return CType(Window.Invoke(action, Window), T)
+    End Function
+
+    Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim Timer As Stopwatch = Stopwatch.StartNew
+        While Not condition()
+            If Timer.Elapsed.TotalSeconds > seconds Then Throw New TimeoutException()
+            Thread.Sleep(50)
+        End While
+    End Sub
+
+    Public Sub WaitFor(condition As Func(Of MainF, Boolean), Optional seconds As Integer = 20)
+        WaitFor(Function() CBool(Window.Invoke(condition, Window)), seconds)
+    End Sub
+
+    ''' <summary>Starts a step that opens a message box, and answers it with the named button.</summary>
+    Public Sub Answer_MessageBox(action As Action(Of MainF), button As String)
+        Answer_Dialog(action, Function(x) x.GetType.Name.Contains("MessageBox"), button)
+    End Sub
+
+    ''' <summary>Starts a step that opens a dialog, waits for it and clicks its button with that text.</summary>
+    Public Sub Answer_Dialog(action As Action(Of MainF), isDialog As Func(Of Form, Boolean), button As String)
+        Main()
+        Window.BeginInvoke(action, Window)
+        Dim Dialog As Form = Nothing
+        WaitFor(Function(f)
+                    Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(isDialog)
+                    Return Dialog IsNot Nothing AndAlso Dialog.Visible
+                End Function)
+        Ui(Sub(f) Dialog.Controls.Cast(Of Control).OfType(Of Button).First(Function(b) b.Text = button).PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Puts a task of each type on the screen and zones in sets of two channels, as a user makes them.
+    ''' </summary>
+    Public Sub Make_Configuration(f As MainF)
+        Clear_Screen(f)
+        For Each Type As _Task_type In [Enum].GetValues(GetType(_Task_type))
+            f.X_Add_New_TASK(Type)
+        Next
+        Channel(f, 0).Update_Set(0, Zones(0, 1, 9))
+        Channel(f, 23).Update_Set(9, Zones(255))
+    End Sub
+
+    ''' <summary>Clears the tasks and zone sets on the screen.</summary>
+    Public Sub Clear_Screen(f As MainF)
+        f.TASK_PANEL.Controls.Clear()
+        f.TASK_COUNTS = 0
+        For ch = 0 To 23
+            Channel(f, ch).Clear_AllSets()
+        Next
+    End Sub
+
+    Public Function Zone_Data(f As MainF) As List(Of Byte())
+        Return Enumerable.Range(0, 24).Select(Function(ch) Channel(f, ch).ZONE_DATA).ToList
+    End Function
+
+    Public Function Tasks(f As MainF) As List(Of Byte())
+        Return f.TASK_PANEL.Controls.Cast(Of task_row).Select(Function(t) CType(t.Get_DATA.Clone, Byte())).ToList
+    End Function
+
+    Public Function Channel(f As MainF, index As Integer) As CH_CONFIG
+        Return f.CH_CONFIG_PANEL.Controls.Find("CH_ZCONFIG_" & index, True).First
+    End Function
+
+    Public Function Zones(ParamArray onZones As Integer()) As Byte()
+        Dim Data(31) As Byte
+        For Each z In onZones
+            Data(z \ 8) = Data(z \ 8) Or (1 << (z Mod 8))
+        Next
+        Return Data
+    End Function
+
+    Public Function TempFile(Optional content As Byte() = Nothing) As String
+        Dim Name As String = Path.GetTempFileName
+        If content IsNot Nothing Then File.WriteAllBytes(Name, content)
+        Return Name
+    End Function
+End Module

@@ -1,0 +1,159 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>The jobs that talk to the unit; the README's test command attaches the FI6000 stand-in.</summary>
+Public Class DeviceTests
+    <Fact>
+    Public Sub The_start_finds_the_unit_and_fills_the_main_window()
+        Main()
+        Ui(Sub(f)
+               Assert.True(DFCU.SpalshScrn.IsDisposed)
+               Assert.Equal(Environment.GetEnvironmentVariable("FI6000_PORT"), f.DFCU_PNAME.Text)
+               Assert.StartsWith("V", f.INFO_VERSION.Text)
+               Assert.Equal(f.INFO_VERSION.Text, f.FUW_CVERSION.Text)
+               Assert.Equal(3, f.SuperTabControl2.Tabs.Count)
+               Assert.Equal(24, f.CH_CONFIG_PANEL.Controls.Count)
+               Assert.Equal(f.TASK_COUNTS, f.TASK_PANEL.Controls.Count)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub With_no_unit_the_splash_says_so_and_offers_Continue()
+        Dim Port As String = Environment.GetEnvironmentVariable("FI6000_PORT")
+        Ui(Sub(f)
+               ' As MainF_Load starts the search.
+               DFCU.SpalshScrn = New SplashSCR
+               AddHandler DFCU.SpalshScrn.BTN_CONT.Click, Sub() DFCU.SpalshScrn.Close()
+               DFCU.SpalshScrn.Show()
+               DFCU.GL_PROGRESSBAR = DFCU.SpalshScrn.FI_PROGGRESS
+               DFCU.GL_PROGRESSTEXT = DFCU.SpalshScrn.FI_INFO
+               Environment.SetEnvironmentVariable("FI6000_PORT", Path.Combine(Path.GetTempPath, "no-such-port"))
+               Dim Detector As New FIAutoDetect(AddressOf f.WriteLog, AddressOf f.DeviceFound)
+           End Sub)
+        Try
+            WaitFor(Function(f) DFCU.SpalshScrn.BTN_CONT.Visible)
+            Ui(Sub(f)
+                   Assert.Equal("No FI6000 Found", DFCU.GL_PROGRESSTEXT.Text)
+                   Assert.True(DFCU.SpalshScrn.BTN_RETRY.Visible)
+                   DFCU.SpalshScrn.BTN_CONT.PerformClick()
+                   Assert.True(DFCU.SpalshScrn.IsDisposed)
+               End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("FI6000_PORT", Port)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub The_second_serial_path_brings_the_settings_into_the_main_window()
+        Ui(Sub(f) f.INFO_NAME.Text = "")
+        Dim Reader As F_DFCU = Ui(Function(f) New F_DFCU(DFCU.DFCU_SERIAL_PORT))
+        Try
+            Reader.GetDeviceSettings()
+            WaitFor(Function(f) f.INFO_NAME.Text <> "")
+            Ui(Sub(f) Assert.Equal(f.DINFO_NAME.Text, f.INFO_NAME.Text))
+        Finally
+            CType(GetType(F_DFCU).GetField("STE_SERIALPORT", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Reader), IDisposable).Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Save_sends_the_settings_and_Refresh_reads_them_back()
+        Ui(Sub(f)
+               f.SuperTabControl2.SelectedTabIndex = 2
+               f.DINFO_NAME.Text = "Hall A"
+               f.DINFO_ADDRESS.Value = 7
+               f.DINFO_CHSTART.Value = 2
+               f.DINFO_CHEND.Value = 20
+               f.DINFO_CHOVERIDE.Checked = True
+               f.DINFO_SNOOZE.Value = 9
+               f.DINFO_PMR.Value = 600
+               f.DINFO_SCANINTRAVEL.Value = 300
+               f.DINFO_DEBOUNCE.Value = 4000
+               f.ButtonX7.PerformClick()
+               f.DINFO_NAME.Text = ""
+               f.DINFO_ADDRESS.Value = 1
+               f.DINFO_CHSTART.Value = 1
+               f.DINFO_CHOVERIDE.Checked = False
+               f.DINFO_DEBOUNCE.Value = 50
+               f.ButtonX8.PerformClick()
+               Assert.Equal("Hall A", f.DINFO_NAME.Text.TrimEnd(ChrW(0)))
+               Assert.Equal("7", f.INFO_ADDRESS.Text)
+               Assert.Equal({7, 2, 20, 9, 600, 300, 4000}, {f.DINFO_ADDRESS.Value, f.DINFO_CHSTART.Value, f.DINFO_CHEND.Value, f.DINFO_SNOOZE.Value, f.DINFO_PMR.Value, f.DINFO_SCANINTRAVEL.Value, f.DINFO_DEBOUNCE.Value})
+               Assert.True(f.DINFO_CHOVERIDE.Checked)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Default_brings_back_the_factory_settings()
+        Ui(Sub(f)
+               f.SuperTabControl2.SelectedTabIndex = 2
+               f.DINFO_ADDRESS.Value = 9
+               f.DINFO_DEBOUNCE.Value = 1234
+               f.ButtonX7.PerformClick()
+           End Sub)
+        Answer_MessageBox(Sub(f) f.ButtonX9.PerformClick(), "Yes")
+        WaitFor(Function(f) f.DINFO_ADDRESS.Value = 1)
+        Ui(Sub(f)
+               Assert.Equal("FI6000", f.DINFO_NAME.Text.Trim)
+               Assert.Equal(200, f.DINFO_DEBOUNCE.Value)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Upload_then_Download_brings_back_the_tasks_and_zone_sets()
+        Dim Expected As List(Of Byte()) = Nothing, ExpectedZones As List(Of Byte()) = Nothing
+        Ui(Sub(f)
+               f.SuperTabControl2.SelectedTabIndex = 0
+               Make_Configuration(f)
+               Expected = Tasks(f)
+               ExpectedZones = Zone_Data(f)
+           End Sub)
+        Answer_Dialog(Sub(f) f.ButtonX3.PerformClick(), Function(d) TypeOf d Is save, "Upload")
+        Ui(Sub(f)
+               Dim Dialog As save = Application.OpenForms.OfType(Of save).Single
+               Assert.Equal(Dialog.ProgressBarX1.Maximum, Dialog.ProgressBarX1.Value)
+               Assert.Equal("OK", Dialog.ButtonX1.Text)
+               Dialog.ButtonX1.PerformClick()
+           End Sub)
+        WaitFor(Function(f) Not Application.OpenForms.OfType(Of save).Any AndAlso f.CanFocus)
+        Ui(Sub(f)
+               Clear_Screen(f)
+               f.ButtonX4.PerformClick()
+               Assert.Equal(Expected, Tasks(f))
+               Assert.Equal(ExpectedZones, Zone_Data(f))
+               Assert.True(f.Enabled)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Selecting_a_firmware_image_reads_its_version_or_refuses_it()
+        Dim Good As String = TempFile(Text.Encoding.ASCII.GetBytes("header_V3.4.5_body"))
+        Dim Bad As String = TempFile(Text.Encoding.ASCII.GetBytes("no marker here"))
+        Ui(Sub(f)
+               f.Select_Firmware(Good)
+               Assert.Equal("V3.4.5", f.FUW_UPDATEVER.Text.TrimEnd(ChrW(0)))
+               Assert.True(f.BTN_UPDATE.Visible)
+           End Sub)
+        Answer_MessageBox(Sub(f) f.Select_Firmware(Bad), "OK")
+        Ui(Sub(f) Assert.False(f.BTN_UPDATE.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Update_uploads_the_image_and_the_unit_then_runs_its_version()
+        Dim Image As Byte() = Enumerable.Range(0, 1500).Select(Function(i) CByte(i Mod 251)).ToArray
+        Text.Encoding.ASCII.GetBytes("_V2.0.1_").CopyTo(Image, 700)
+        Dim Firmware As String = TempFile(Image)
+        Ui(Sub(f)
+               f.SuperTabControl2.SelectedTabIndex = 2
+               f.Select_Firmware(Firmware)
+               f.BTN_UPDATE.PerformClick()
+               Dim Status As Download_Status = Application.OpenForms.OfType(Of Download_Status).Single
+               Assert.Equal("Firmware Updater", Status.Text)
+               Assert.Equal("Click OK to Continue..", Status.FI_INFO.Text)
+               Assert.Equal("V2.0.1", f.INFO_VERSION.Text)
+               Status.ButtonX1.PerformClick()
+               Assert.True(f.Enabled)
+               Assert.Equal(0, f.SuperTabControl2.SelectedTabIndex)
+           End Sub)
+    End Sub
+End Class
