@@ -31,7 +31,7 @@ Partial Class CH_CONFIG
         '
         Me.CH_LABEL.BackColor = System.Drawing.Color.White
         Me.CH_LABEL.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.CH_LABEL.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CH_LABEL.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CH_LABEL.ForeColor = System.Drawing.Color.Black
         Me.CH_LABEL.Name = "CH_LABEL"
         Me.CH_LABEL.TabIndex = 0
@@ -60,8 +60,8 @@ Partial Class CH_CONFIG
         'TableLayoutPanel1
         '
         Me.TableLayoutPanel1.ColumnCount = 2
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.CH_LABEL, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.SET_NO, 1, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.ZONE_LIST, 0, 1)

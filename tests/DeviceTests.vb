@@ -135,7 +135,7 @@ Public Class DeviceTests
                Assert.True(f.BTN_UPDATE.Visible)
            End Sub)
         Answer_MessageBox(Sub(f) f.Select_Firmware(Bad), "OK")
-        Ui(Sub(f) Assert.False(f.BTN_UPDATE.Visible))
+        WaitFor(Function(f) Not f.BTN_UPDATE.Visible)
     End Sub
 
     <Fact>

@@ -54,7 +54,8 @@ Namespace DevComponents.Editors
             End Get
             Set(value As String)
                 Dim number As Integer
-                If Integer.TryParse(value, number) Then Me.Value = number Else MyBase.Text = value
+                MyBase.Text = value
+                If Integer.TryParse(value, number) Then Me.Value = number
             End Set
         End Property
     End Class
