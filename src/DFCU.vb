@@ -587,6 +587,8 @@ Public Module DFCU
         ' A minimum length of zero means no reply is awaited; the settings are read again straight
         ' afterwards.
         SP_WRITE_XT(Reset_Key, DFCU_COMMANDS.DFCU_NULL, NULL, NULL, 200)
+        ' The key must leave the port before Obtain_Settings discards the output buffer.
+        Thread.Sleep(UART_WAIT_TIME)
         Obtain_Settings()
     End Sub
 #End Region

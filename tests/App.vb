@@ -40,7 +40,7 @@ Public Module App
     Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim Timer As Stopwatch = Stopwatch.StartNew
         While Not condition()
-            If Timer.Elapsed.TotalSeconds > seconds Then Throw New TimeoutException()
+            If Timer.Elapsed.TotalSeconds > seconds Then Throw New TimeoutException(String.Join(",", CType(Window.Invoke(Function() Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType.Name & ":" & x.Visible & ":" & x.Enabled & ":" & DFCU_Text()).ToArray), String())))
             Thread.Sleep(50)
         End While
     End Sub
@@ -52,11 +52,12 @@ Public Module App
     ''' <summary>Starts a step that opens a message box, and answers it with the named button.</summary>
     Public Sub Answer_MessageBox(action As Action(Of MainF), button As String)
         Answer_Dialog(action, Function(x) x.GetType.Name.Contains("MessageBox"), button)
+        WaitFor(Function(f) Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType.Name.Contains("MessageBox")) AndAlso f.CanFocus)
     End Sub
 
     ''' <summary>Starts a step that opens a dialog, waits for it and clicks its button with that text.</summary>
     Public Sub Answer_Dialog(action As Action(Of MainF), isDialog As Func(Of Form, Boolean), button As String)
-        Main()
+        WaitFor(Function(f) f.CanFocus)
         Window.BeginInvoke(action, Window)
         Dim Dialog As Form = Nothing
         WaitFor(Function(f)
@@ -89,6 +90,10 @@ Public Module App
 
     Public Function Zone_Data(f As MainF) As List(Of Byte())
         Return Enumerable.Range(0, 24).Select(Function(ch) Channel(f, ch).ZONE_DATA).ToList
+    End Function
+
+    Function DFCU_Text() As String
+        Return If(DFCU.GL_PROGRESSTEXT Is Nothing, "", DFCU.GL_PROGRESSTEXT.Text) & "/" & Window.DINFO_ADDRESS.Value
     End Function
 
     Public Function Tasks(f As MainF) As List(Of Byte())
