@@ -40,7 +40,7 @@ Public Module App
     Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim Timer As Stopwatch = Stopwatch.StartNew
         While Not condition()
-            If Timer.Elapsed.TotalSeconds > seconds Then Throw New TimeoutException(String.Join(",", CType(Window.Invoke(Function() Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType.Name & ":" & x.Visible & ":" & x.Enabled & ":" & DFCU_Text()).ToArray), String())))
+            If Timer.Elapsed.TotalSeconds > seconds Then Throw New TimeoutException("Open: " & String.Join(",", CType(Window.Invoke(Function() Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType.Name).ToArray), String())))
             Thread.Sleep(50)
         End While
     End Sub
@@ -90,10 +90,6 @@ Public Module App
 
     Public Function Zone_Data(f As MainF) As List(Of Byte())
         Return Enumerable.Range(0, 24).Select(Function(ch) Channel(f, ch).ZONE_DATA).ToList
-    End Function
-
-    Function DFCU_Text() As String
-        Return If(DFCU.GL_PROGRESSTEXT Is Nothing, "", DFCU.GL_PROGRESSTEXT.Text) & "/" & Window.DINFO_ADDRESS.Value
     End Function
 
     Public Function Tasks(f As MainF) As List(Of Byte())
