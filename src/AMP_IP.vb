@@ -550,7 +550,7 @@ Public Class AMP_IP
             sendout.WriteByte(2)
             sendout.WriteByte(&H40)
             sendout.WriteByte(0)
-            Dim checksum As Byte = &H40 Xor &H2
+            Dim checksum As Byte = &H40 Xor 0
             sendout.WriteByte(checksum)
             sendout.WriteByte(End_Packet)
             Return sendout.ToArray

@@ -432,8 +432,11 @@ Public Module DFCU
         CFG_STATUS.Text = ""
         CFG_BTN.Enabled = False
         'Send Init_CFG_UD Command
-        If SP_WRITE_XT({Starting_Token, DFCU_COMMANDS.DFCU_Init_CFG_UD}, DFCU_COMMANDS.DFCU_Acknowledged, 2, NULL, 200) Then
-            'Device Is Ready To Receive Configuration
+        If SP_WRITE_XT({Starting_Token, DFCU_COMMANDS.DFCU_Init_CFG_UD}, DFCU_COMMANDS.DFCU_Acknowledged, 2, NULL, 200) = DFCU_COMMANDS.DFCU_NULL Then
+            'Device Is Not Ready To Receive Configuration
+            CFG_STATUS.Text = "FI6000 Is Not Responding"
+            CFG_BTN.Enabled = True
+            Exit Sub
         End If
         'Send Limits And Zone Data
         Dim PACKET_SENT As Integer = 0

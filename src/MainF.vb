@@ -141,8 +141,8 @@ Public Class MainF
     Public Sub Pack_Configuration(Filename As String)
         Packed_Data.Clear()
 
-        ' Block 0 holds the header, a "T" marker and the task count. Blocks 1 to 24 hold the zone
-        ' data of channels 0 to 23.
+        ' Block 0 holds the header, a "T" marker, the task count and each task ("#" and its 8
+        ' bytes). Blocks 1 to 24 hold the zone data of channels 0 to 23.
         For ch_blk_ptr = 0 To 24
             Dim ch_data As New List(Of Byte)
             If ch_blk_ptr = 0 Then
@@ -469,7 +469,6 @@ Public Class MainF
                 DFCU.GL_PROGRESSBAR.Value = 100
                 DFCU.GL_PROGRESSTEXT.Text = "No FI6000 Found"
                 DFCU.SpalshScrn.BTN_CONT.Show()
-                DFCU.SpalshScrn.BTN_RETRY.Show()
             End If
         End If
 
@@ -518,7 +517,7 @@ Public Class MainF
     End Sub
 
     Private Sub ButtonX11_Click(sender As Object, e As EventArgs) Handles ButtonX11.Click
-        ' Only the counter is cleared here. The task rows and TASK_DB are left as they are.
+        TASK_PANEL.Controls.Clear()
         TASK_COUNTS = 0
 
     End Sub

@@ -24,7 +24,7 @@ Public Class AmpIpTests
         Dim Amp As New AMP_IP(Nothing, False)
         Assert.Equal(Head.Concat({3, &H20, 1, 2, &H23, &HD}), Amp.Remote_Setting(Target, {1, 2}))
         Assert.Equal(Head.Concat({3, &H40, 2, 9, &H4B, &HD}), Amp.MR_TRIGGER(Target, 9))
-        Assert.Equal(Head.Concat({2, &H40, 0, &H42, &HD}), Amp.MR_SYNC(Target))
+        Assert.Equal(Head.Concat({2, &H40, 0, &H40, &HD}), Amp.MR_SYNC(Target))
     End Sub
 
     Private Function Parsed(frame As Byte()) As List(Of AMP_IP.AMP_PARSED)

@@ -49,23 +49,32 @@ Public Module App
         WaitFor(Function() CBool(Window.Invoke(condition, Window)), seconds)
     End Sub
 
-    ''' <summary>Starts a step that opens a message box, and answers it with the named button.</summary>
-    Public Sub Answer_MessageBox(action As Action(Of MainF), button As String)
-        Answer_Dialog(action, Function(x) x.GetType.Name.Contains("MessageBox"), button)
-        WaitFor(Function(f) Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType.Name.Contains("MessageBox")) AndAlso f.CanFocus)
+    ''' <summary>
+    ''' Starts a step that opens a message box, and answers it with the named button; owner is the
+    ''' window that the step runs in, the main window when not given.
+    ''' </summary>
+    Public Sub Answer_MessageBox(action As Action(Of MainF), button As String, Optional owner As Form = Nothing)
+        Answer_Dialog(action, Function(x) x.GetType.Name.Contains("MessageBox"), button, owner)
+        WaitFor(Function(f) Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType.Name.Contains("MessageBox")) AndAlso If(owner, f).CanFocus)
     End Sub
 
     ''' <summary>Starts a step that opens a dialog, waits for it and clicks its button with that text.</summary>
-    Public Sub Answer_Dialog(action As Action(Of MainF), isDialog As Func(Of Form, Boolean), button As String)
-        WaitFor(Function(f) f.CanFocus)
+    Public Sub Answer_Dialog(action As Action(Of MainF), isDialog As Func(Of Form, Boolean), button As String, Optional owner As Form = Nothing)
+        Dim Dialog As Form = Open_Dialog(action, isDialog, owner)
+        Ui(Sub(f) Dialog.Controls.Cast(Of Control).OfType(Of Button).First(Function(b) b.Text = button).PerformClick())
+    End Sub
+
+    ''' <summary>Starts a step that opens a dialog, once its owner is usable, and waits for it.</summary>
+    Public Function Open_Dialog(action As Action(Of MainF), isDialog As Func(Of Form, Boolean), Optional owner As Form = Nothing) As Form
+        WaitFor(Function(f) If(owner, f).CanFocus)
         Window.BeginInvoke(action, Window)
         Dim Dialog As Form = Nothing
         WaitFor(Function(f)
                     Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(isDialog)
                     Return Dialog IsNot Nothing AndAlso Dialog.Visible
                 End Function)
-        Ui(Sub(f) Dialog.Controls.Cast(Of Control).OfType(Of Button).First(Function(b) b.Text = button).PerformClick())
-    End Sub
+        Return Dialog
+    End Function
 
     ''' <summary>
     ''' Puts a task of each type on the screen and zones in sets of two channels, as a user makes them.
@@ -79,10 +88,10 @@ Public Module App
         Channel(f, 23).Update_Set(9, Zones(255))
     End Sub
 
-    ''' <summary>Clears the tasks and zone sets on the screen.</summary>
+    ''' <summary>Clears the tasks, through Reset Tasks, and the zone sets on the screen.</summary>
     Public Sub Clear_Screen(f As MainF)
-        f.TASK_PANEL.Controls.Clear()
-        f.TASK_COUNTS = 0
+        f.SuperTabControl2.SelectedTabIndex = 0
+        f.ButtonX11.PerformClick()
         For ch = 0 To 23
             Channel(f, ch).Clear_AllSets()
         Next

@@ -23,7 +23,7 @@ Public Class DeviceTests
         Ui(Sub(f)
                ' As MainF_Load starts the search.
                DFCU.SpalshScrn = New SplashSCR
-               AddHandler DFCU.SpalshScrn.BTN_CONT.Click, Sub() DFCU.SpalshScrn.Close()
+               AddHandler DFCU.SpalshScrn.BTN_CONT.Click, AddressOf f.Continue_FIAPP
                DFCU.SpalshScrn.Show()
                DFCU.GL_PROGRESSBAR = DFCU.SpalshScrn.FI_PROGGRESS
                DFCU.GL_PROGRESSTEXT = DFCU.SpalshScrn.FI_INFO
@@ -34,9 +34,13 @@ Public Class DeviceTests
             WaitFor(Function(f) DFCU.SpalshScrn.BTN_CONT.Visible)
             Ui(Sub(f)
                    Assert.Equal("No FI6000 Found", DFCU.GL_PROGRESSTEXT.Text)
-                   Assert.True(DFCU.SpalshScrn.BTN_RETRY.Visible)
+                   Assert.False(DFCU.SpalshScrn.BTN_RETRY.Visible)
+                   f.Hide()
                    DFCU.SpalshScrn.BTN_CONT.PerformClick()
                    Assert.True(DFCU.SpalshScrn.IsDisposed)
+                   Assert.True(f.Visible)
+                   f.SuperTabControl2.SelectedTabIndex = 2
+                   Assert.True(f.AE_CONNECT.Visible)
                End Sub)
         Finally
             Environment.SetEnvironmentVariable("FI6000_PORT", Port)
@@ -45,15 +49,28 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub The_second_serial_path_brings_the_settings_into_the_main_window()
-        Ui(Sub(f) f.INFO_NAME.Text = "")
+        Dim Header As Func(Of MainF, String()) = Function(f) {f.INFO_NAME.Text, f.INFO_ADDRESS.Text, f.INFO_VERSION.Text}
+        Dim Clear As Action(Of MainF) = Sub(f)
+                                            f.INFO_NAME.Text = ""
+                                            f.INFO_ADDRESS.Text = ""
+                                            f.INFO_VERSION.Text = ""
+                                        End Sub
+        Ui(Clear)
         Dim Reader As F_DFCU = Ui(Function(f) New F_DFCU(DFCU.DFCU_SERIAL_PORT))
         Try
             Reader.GetDeviceSettings()
-            WaitFor(Function(f) f.INFO_NAME.Text <> "")
-            Ui(Sub(f) Assert.Equal(f.DINFO_NAME.Text, f.INFO_NAME.Text))
+            WaitFor(Function(f) f.INFO_VERSION.Text <> "")
         Finally
             CType(GetType(F_DFCU).GetField("STE_SERIALPORT", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Reader), IDisposable).Dispose()
         End Try
+        Dim Brought As String() = Ui(Header)
+        Ui(Sub(f)
+               Clear(f)
+               f.SuperTabControl2.SelectedTabIndex = 2
+               f.ButtonX8.PerformClick()
+               Assert.Equal(Header(f), Brought)
+               Assert.All(Brought, Sub(s) Assert.NotEqual("", s))
+           End Sub)
     End Sub
 
     <Fact>
@@ -123,6 +140,28 @@ Public Class DeviceTests
                Assert.Equal(ExpectedZones, Zone_Data(f))
                Assert.True(f.Enabled)
            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub With_no_unit_Upload_ends_after_one_message_and_the_dialog_stays_usable()
+        Dim Port As IO.Ports.SerialPort = GetType(DFCU).GetProperty("SERIAL_PORT", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Ui(Sub(f)
+               f.SuperTabControl2.SelectedTabIndex = 0
+               Port.Close()
+           End Sub)
+        Try
+            Dim Dialog As save = Open_Dialog(Sub(f) f.ButtonX3.PerformClick(), Function(d) TypeOf d Is save)
+            Answer_MessageBox(Sub(f) Dialog.ButtonX1.PerformClick(), "OK", Dialog)
+            WaitFor(Function(f) Dialog.ButtonX1.Enabled)
+            Ui(Sub(f)
+                   Assert.Equal("FI6000 Is Not Responding", Dialog.status.Text)
+                   Assert.True(Dialog.ButtonX1.Enabled)
+                   Assert.Equal("Upload", Dialog.ButtonX1.Text)
+                   Dialog.Close()
+               End Sub)
+        Finally
+            Ui(Sub(f) Port.Open())
+        End Try
     End Sub
 
     <Fact>

@@ -22,6 +22,22 @@ Public Class TaskTests
     End Sub
 
     <Fact>
+    Public Sub Reset_Tasks_clears_the_rows_so_a_saved_file_holds_only_the_new_task()
+        Dim Name As String = TempFile()
+        Ui(Sub(f)
+               Clear_Screen(f)
+               f.X_Add_New_TASK(_Task_type.MSG_TRIGGER)
+               f.X_Add_New_TASK(_Task_type.RELAY)
+               f.ButtonX11.PerformClick()
+               f.Add_Task_PANEL1.ButtonX1.PerformClick()
+               Assert.Single(f.TASK_PANEL.Controls)
+               f.Pack_Configuration(Name)
+           End Sub)
+        Dim Header As Byte() = Text.Encoding.ASCII.GetBytes("FI6K_CFGT").Concat({1, AscW("#"), 0, 0, 0, 0, 0, 0, 0, 0, AscW("Z")}).ToArray
+        Assert.Equal(Header, IO.File.ReadAllBytes(Name).Take(Header.Length))
+    End Sub
+
+    <Fact>
     Public Sub Each_task_type_starts_from_its_template()
         Ui(Sub(f)
                Clear_Screen(f)
