@@ -460,9 +460,8 @@ Public Class AMP_IP
         For Each item As Byte In zones_data
             checksum = CType(CType(checksum, Byte) Xor item, Byte)
         Next
-        ' &H21 is the value of Packet_Type.Remote_Mic_Enable. It is XORed with the mic type, the
-        ' priority and the XOR of the zone bytes.
-        sendout(sendout.Length - 2) = &H21 Xor Remote_mic_type Xor Priority Xor checksum
+        ' The command is XORed with the mic type, the priority and the XOR of the zone bytes.
+        sendout(sendout.Length - 2) = Command Xor Remote_mic_type Xor Priority Xor checksum
         sendout(sendout.Length - 1) = End_Packet
         sendout(5) = zones_data.Length + 3
         IO_Send(sendout, 0, sendout.Length)

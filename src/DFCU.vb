@@ -260,7 +260,8 @@ Public Module DFCU
                 Obtain_Settings()
                 Application.DoEvents()
                 OTHER_TIMER.Start()
-                For i = 0 To 2
+                ' The first request and each of the three retries are checked.
+                For i = 0 To 3
                     While OTHER_TIMER.ElapsedMilliseconds < 500
                         If DFCU_SETTINGS_OBTAINED Then Exit While
                     End While
@@ -270,12 +271,14 @@ Public Module DFCU
                         DFCU_SETTINGS_OBTAINED = False
                         Return True
                     End If
+                    If i = 3 Then Exit For
                     GL_PROGRESSTEXT.Text = "Downloading Settings...Retry " & (i + 1)
                     Obtain_Settings()
                     OTHER_TIMER.Restart()
                     Application.DoEvents()
                 Next
-                Return False
+                ' No settings: the port is closed and the failure shown below.
+                Exit Try
             End If
         Catch ex As Exception
         End Try
@@ -366,12 +369,17 @@ Public Module DFCU
                     GL_PROGRESSTEXT.Text = "Establishing Connection..."
                     Application.DoEvents()
                     If Connect_FI() Then
-                        'Download CFG And Report Sucess
-                        Download_DEVICE_CFG()
+                        'Download CFG And Report Its Result
+                        Dim CFG_RESULT As String = Download_DEVICE_CFG()
                         MainF.AE_CONNECT.Visible = False
                         GL_PROGRESSBAR.Value = 100
-                        GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Normal
-                        GL_PROGRESSTEXT.Text = "Click OK to Continue.."
+                        If CFG_RESULT = "OK" Then
+                            GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Normal
+                            GL_PROGRESSTEXT.Text = "Click OK to Continue.."
+                        Else
+                            GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Paused
+                            GL_PROGRESSTEXT.Text = CFG_RESULT
+                        End If
                     Else
                         GL_PROGRESSBAR.Value = 100
                         GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Paused
@@ -440,6 +448,7 @@ Public Module DFCU
         End If
         'Send Limits And Zone Data
         Dim PACKET_SENT As Integer = 0
+        Dim PACKET_TRIES As Integer = 4
         ' There are 25 packets: packet 0 carries the tasks and packets 1 to 24 carry zones
         ' CH_ZCONFIG_0 to CH_ZCONFIG_23.
         While PACKET_SENT < 25
@@ -472,8 +481,18 @@ Public Module DFCU
             Next
             PACKET.Add(TOTAL_LEN)
             ' The packet counter only moves on when the packet is acknowledged, so a packet that
-            ' gets no reply is sent again.
-            If SP_WRITE_XT(PACKET.ToArray, DFCU_COMMANDS.DFCU_Acknowledged, 2, NULL, 200) Then PACKET_SENT += 1
+            ' gets no reply is sent again, up to 4 times in all.
+            If SP_WRITE_XT(PACKET.ToArray, DFCU_COMMANDS.DFCU_Acknowledged, 2, NULL, 200) Then
+                PACKET_SENT += 1
+                PACKET_TRIES = 4
+            Else
+                PACKET_TRIES -= 1
+                If PACKET_TRIES = NULL Then
+                    CFG_STATUS.Text = "FI6000 Is Not Responding"
+                    CFG_BTN.Enabled = True
+                    Exit Sub
+                End If
+            End If
             CFG_PROGRESSBAR.Value = (PACKET_SENT / 25) * 100
             Application.DoEvents()
         End While
@@ -506,70 +525,79 @@ Public Module DFCU
                 'Connection Lost
                 Return "FI6000 Is Not Responding"
             End If
-            Dim TASK_HEADER As Byte = &H23
-            Dim HEADER As Byte = SERIAL_PORT.ReadByte
-            If HEADER = TASK_HEADER Then 'Family !
-                Dim TOTAL_BYTES As Integer = SERIAL_PORT.ReadByte 'Byte After The Header
-                Dim CURRENTBYTE As Integer = NULL
-                '0 Task Config || > 0 Zone Config
-                Dim ZONE_IDX As Integer = SERIAL_PORT.ReadByte
-                If ZONE_IDX = NULL Then
-                    MainF.TASK_COUNTS = NULL
-                    GL_PROGRESSTEXT.Text = "Downloading Tasks..."
-                    ' Here TOTAL_BYTES is the number of tasks. Bytes that do not start with 0x54
-                    ' are skipped without being counted.
-                    While CURRENTBYTE < TOTAL_BYTES
-                        If SERIAL_PORT.ReadByte = &H54 Then 'TASK
-                            Dim TASK_ID As Integer = SERIAL_PORT.ReadByte
-                            Dim TASK_TYPE As _Task_type = SERIAL_PORT.ReadByte
-                            Dim TASK_DATA(7) As Byte
-                            TASK_DATA(0) = TASK_ID
-                            TASK_DATA(1) = TASK_TYPE
-                            'READ REST OF DATA
-                            SERIAL_PORT.Read(TASK_DATA, 2, 6)
-                            ' The checksum byte is consumed to stay aligned with the stream; it is
-                            ' not compared.
-                            Dim CSUM As Byte = SERIAL_PORT.ReadByte
-                            Try
-                                MainF.Add_TASK_(TASK_DATA)
-                            Catch ex As Exception
-                                'Corrupted ,Re-Download
-                                Return "Data Corrupted"
-                            End Try
-                            CURRENTBYTE += 1
-                        End If
-                    End While
-                ElseIf ZONE_IDX < 25 Then 'Lesss Than 25 Is Confirmed A Zone
-                    ' Zone index 1 maps to control CH_ZCONFIG_0.
-                    ZONE_IDX -= 1
-                    Dim ReadSetCount As Integer = NULL
-                    Dim TARGET_ZONE As CH_CONFIG = MainF.CH_CONFIG_PANEL.Controls.Find("CH_ZCONFIG_" & ZONE_IDX, True).First
-                    TARGET_ZONE.Clear_AllSets()
-                    While ReadSetCount < 10  '10 SETS PER PACKET
-                        Dim THIS_SET_HEADER As Byte = &H53 'SET
-                        If SERIAL_PORT.ReadByte = THIS_SET_HEADER Then
-                            Dim SET_ID As Integer = SERIAL_PORT.ReadByte
-                            ' The array holds 33 bytes, but only 32 are read, so the last element
-                            ' stays 0.
-                            Dim DATA(32) As Byte
-                            If SERIAL_PORT.ReadByte = &H7B Then '33 BYTE DATA OPENER
-                                ' The pause gives all 32 bytes time to arrive, since Read returns
-                                ' only the bytes already received.
-                                Thread.Sleep(40)
-                                SERIAL_PORT.Read(DATA, NULL, 32)
-                                TARGET_ZONE.Update_Set(SET_ID, DATA)
-                            Else
-                                'OVERLAPPED ! 
+            ' A reply that stops short times out on a read: that is reported as text as well.
+            Try
+                Dim TASK_HEADER As Byte = &H23
+                Dim HEADER As Byte = SERIAL_PORT.ReadByte
+                If HEADER = TASK_HEADER Then 'Family !
+                    Dim TOTAL_BYTES As Integer = SERIAL_PORT.ReadByte 'Byte After The Header
+                    Dim CURRENTBYTE As Integer = NULL
+                    '0 Task Config || > 0 Zone Config
+                    Dim ZONE_IDX As Integer = SERIAL_PORT.ReadByte
+                    If ZONE_IDX = NULL Then
+                        MainF.TASK_COUNTS = NULL
+                        GL_PROGRESSTEXT.Text = "Downloading Tasks..."
+                        ' Here TOTAL_BYTES is the number of tasks. Bytes that do not start with 0x54
+                        ' are skipped without being counted.
+                        While CURRENTBYTE < TOTAL_BYTES
+                            If SERIAL_PORT.ReadByte = &H54 Then 'TASK
+                                Dim TASK_ID As Integer = SERIAL_PORT.ReadByte
+                                Dim TASK_TYPE As _Task_type = SERIAL_PORT.ReadByte
+                                Dim TASK_DATA(7) As Byte
+                                TASK_DATA(0) = TASK_ID
+                                TASK_DATA(1) = TASK_TYPE
+                                'READ REST OF DATA, Each Byte Awaited
+                                For B = 2 To 7
+                                    TASK_DATA(B) = SERIAL_PORT.ReadByte
+                                Next
+                                ' The checksum byte is consumed to stay aligned with the stream; it is
+                                ' not compared.
+                                Dim CSUM As Byte = SERIAL_PORT.ReadByte
+                                Try
+                                    MainF.Add_TASK_(TASK_DATA)
+                                Catch ex As Exception
+                                    'Corrupted ,Re-Download
+                                    Return "Data Corrupted"
+                                End Try
+                                CURRENTBYTE += 1
                             End If
-                            Dim CSUM As Byte = SERIAL_PORT.ReadByte
-                            ReadSetCount += 1
-                        Else
-                            'ERR BAD RESPONSE , MAYBE
-                        End If
-                    End While
-                    TARGET_ZONE.Show_FirstSet()
+                        End While
+                    ElseIf ZONE_IDX < 25 Then 'Lesss Than 25 Is Confirmed A Zone
+                        ' Zone index 1 maps to control CH_ZCONFIG_0.
+                        ZONE_IDX -= 1
+                        Dim ReadSetCount As Integer = NULL
+                        Dim TARGET_ZONE As CH_CONFIG = MainF.CH_CONFIG_PANEL.Controls.Find("CH_ZCONFIG_" & ZONE_IDX, True).First
+                        TARGET_ZONE.Clear_AllSets()
+                        While ReadSetCount < 10  '10 SETS PER PACKET
+                            Dim THIS_SET_HEADER As Byte = &H53 'SET
+                            If SERIAL_PORT.ReadByte = THIS_SET_HEADER Then
+                                Dim SET_ID As Integer = SERIAL_PORT.ReadByte
+                                ' The array holds 33 bytes, but only 32 are read, so the last element
+                                ' stays 0.
+                                Dim DATA(32) As Byte
+                                If SERIAL_PORT.ReadByte = &H7B Then '33 BYTE DATA OPENER
+                                    ' The pause gives the 32 bytes time to arrive; each is read in
+                                    ' turn, so a late one is still awaited.
+                                    Thread.Sleep(40)
+                                    For B = 0 To 31
+                                        DATA(B) = SERIAL_PORT.ReadByte
+                                    Next
+                                    TARGET_ZONE.Update_Set(SET_ID, DATA)
+                                Else
+                                    'OVERLAPPED ! 
+                                End If
+                                Dim CSUM As Byte = SERIAL_PORT.ReadByte
+                                ReadSetCount += 1
+                            Else
+                                'ERR BAD RESPONSE , MAYBE
+                            End If
+                        End While
+                        TARGET_ZONE.Show_FirstSet()
+                    End If
                 End If
-            End If
+            Catch ex As TimeoutException
+                Return "Data Corrupted"
+            End Try
             While SERIAL_PORT.BytesToRead <> NULL
                 SERIAL_PORT.ReadExisting()
             End While

@@ -38,7 +38,13 @@ Public Class F_DFCU
 	Private Sub OnData(ByVal data As Byte())
 		Dim i As Integer
 		For i = 0 To data.Length - 1
-			FeedByte(data(i))
+			' A frame the parser refuses is dropped, and the next start token begins a new one.
+			Try
+				FeedByte(data(i))
+			Catch ex As Exception
+				DFCU_Idle = True
+				Proc_State = DFCU_COMMANDS.DFCU_NULL
+			End Try
 		Next
 	End Sub
 

@@ -212,7 +212,8 @@ Public Class MainF
                     ' An index outside 0 to 23 finds no control, and First then throws.
                     Dim CG_X As CH_CONFIG = CH_CONFIG_PANEL.Controls.Find("CH_ZCONFIG_" & ZONE_INDEX, True).First
                     CG_X.Clear_AllSets()
-                    While set_ptr < 10
+                    ' A file that ends before the tenth set ends the loop there.
+                    While set_ptr < 10 And CFG_STRM.Position < CFG_STRM.Length
                         ' Bytes other than "S" are skipped while the loop waits for the next set.
                         Dim s_data As Integer = CFG_STRM.ReadByte()
                         If s_data = AscW("S") Then
@@ -227,8 +228,8 @@ Public Class MainF
                 End If
             End While
 
-            CFG_STRM.Dispose()
         End If
+        CFG_STRM.Dispose()
 
     End Sub
 

@@ -1,8 +1,11 @@
 Public Class SplashSCR
     Protected Overrides Sub OnPaintBackground(ByVal pevent As PaintEventArgs)
         Dim g As Graphics = pevent.Graphics
-        ' Stretches the image over the whole form, so BackColor never shows.
-        g.DrawImage(My.Resources.spalshscreen, New Rectangle(0, 0, Me.Width, Me.Height))
+        ' Stretches the image over the whole form, so BackColor never shows. Each read of the
+        ' resource makes a new bitmap, which is disposed once drawn.
+        Using SPLASH As Image = My.Resources.spalshscreen
+            g.DrawImage(SPLASH, New Rectangle(0, 0, Me.Width, Me.Height))
+        End Using
     End Sub
 
     ''' <summary>

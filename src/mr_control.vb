@@ -27,8 +27,8 @@ Public Class MR_CONTROL
 
     Private Sub MR_ADDRESS_ValueChanged(sender As Object, e As EventArgs) Handles MSG_ID.ValueChanged, REPEAT_COUNT.ValueChanged, MR_ADDRESS.ValueChanged
         Try
-            ' A repeat of -1 overflows a byte; the write is then skipped.
-            MR_DATA(sender.Tag) = sender.Value
+            ' A repeat of -1 is kept as the byte 255.
+            MR_DATA(sender.Tag) = sender.Value And 255
         Catch ex As Exception
 
         End Try

@@ -20,6 +20,7 @@ Public Class AmpIpTests
         ZoneStates(0) = True
         ZoneStates(9) = True
         Assert.Equal(Head.Concat({5, &H21, 0, 3, 1, 2, &H21, &HD}), Sent(Sub(a) a.Send(Target, AMP_IP.Packet_Type.Remote_Mic_Enable, AMP_IP.Remote_Mic_Type.PD1160, 3, ZoneStates)))
+        Assert.Equal(Head.Concat({5, &H22, 0, 3, 1, 2, &H22, &HD}), Sent(Sub(a) a.Send(Target, AMP_IP.Packet_Type.Remote_Mic_Disable, AMP_IP.Remote_Mic_Type.PD1160, 3, ZoneStates)))
         Assert.Equal(New Byte() {&H41, &H6D, 5, &H47, &HFF, 3, &H40, 2, 7, &H45, &HD}, Sent(Sub(a) a.MR_SEND(Nothing, 5, AMP_IP.MRCOMMANDS.MR_TRIGGER_REQ, 7)))
         Dim Amp As New AMP_IP(Nothing, False)
         Assert.Equal(Head.Concat({3, &H20, 1, 2, &H23, &HD}), Amp.Remote_Setting(Target, {1, 2}))

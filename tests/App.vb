@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.IO.Ports
+Imports System.Reflection
 Imports System.Threading
 
 ' DFCU is one shared module and the program has one main window: the tests run one at a time.
@@ -117,9 +119,73 @@ Public Module App
         Return Data
     End Function
 
+    ''' <summary>The serial port that DFCU talks through.</summary>
+    Public Function Program_Port() As SerialPort
+        Return GetType(DFCU).GetProperty("SERIAL_PORT", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    End Function
+
+    ''' <summary>Moves the program's port, and the one Connect_FI opens, to another unit's port.</summary>
+    Public Sub Use_Port(name As String)
+        Program_Port.Close()
+        Program_Port.PortName = name
+        Program_Port.Open()
+        DFCU.DFCU_SERIAL_PORT = name
+    End Sub
+
+    ''' <summary>Runs the test with the program's port on a Scripted_Unit of these steps, then on the stand-in again.</summary>
+    Public Sub On_Unit(steps As String(), test As Action)
+        Using Unit As New Scripted_Unit(steps)
+            Try
+                Ui(Sub(f) Use_Port(Unit.Port))
+                test()
+            Finally
+                Ui(Sub(f) Use_Port(Environment.GetEnvironmentVariable("FI6000_PORT")))
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A step of a Scripted_Unit: it takes in the next count bytes that the program sends.</summary>
+    Public Function Hear(count As Integer) As String
+        Return "head -c " & count & " >/dev/null"
+    End Function
+
+    ''' <summary>A step of a Scripted_Unit: it sends these bytes in one write.</summary>
+    Public Function Answer(ParamArray data As Byte()) As String
+        Return "printf '" & String.Concat(data.Select(Function(b) "\" & Convert.ToString(b, 8).PadLeft(3, "0"c))) & "'"
+    End Function
+
+    ''' <summary>An Obtain_Settings reply: channels 1 to 24, address 1 and this firmware version.</summary>
+    Public Function Settings_Reply(version As String) As Byte()
+        Return New Byte() {&H24, 14, 18, &H26, 4, 1, 24, &H26, 2, 1, &H26, 10}.Concat(Text.Encoding.ASCII.GetBytes(version)).ToArray
+    End Function
+
     Public Function TempFile(Optional content As Byte() = Nothing) As String
         Dim Name As String = Path.GetTempFileName
         If content IsNot Nothing Then File.WriteAllBytes(Name, content)
         Return Name
     End Function
 End Module
+
+''' <summary>
+''' A unit that runs its steps (Hear, Answer, shell lines) in turn on one end of a pseudo-terminal pair,
+''' then takes in all else and answers nothing; Port is the program's end.
+''' </summary>
+Public Class Scripted_Unit
+    Implements IDisposable
+    ReadOnly Folder As String = Path.Combine(Path.GetTempPath, Path.GetRandomFileName)
+    ReadOnly Socat As Process
+    Public ReadOnly Port As String = Path.Combine(Folder, "app")
+
+    Public Sub New(ParamArray steps As String())
+        Directory.CreateDirectory(Folder)
+        File.WriteAllLines(Path.Combine(Folder, "unit.sh"), steps.Concat({"exec cat >/dev/null"}))
+        Socat = Process.Start("socat", "pty,raw,echo=0,ignoreeof,link=" & Port & " ""EXEC:sh " & Path.Combine(Folder, "unit.sh") & """")
+        WaitFor(Function() File.Exists(Port))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Socat.Kill()
+        Socat.WaitForExit()
+        Directory.Delete(Folder, True)
+    End Sub
+End Class

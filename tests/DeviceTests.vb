@@ -55,14 +55,21 @@ Public Class DeviceTests
                                             f.INFO_ADDRESS.Text = ""
                                             f.INFO_VERSION.Text = ""
                                         End Sub
-        Ui(Clear)
-        Dim Reader As F_DFCU = Ui(Function(f) New F_DFCU(DFCU.DFCU_SERIAL_PORT))
-        Try
-            Reader.GetDeviceSettings()
-            WaitFor(Function(f) f.INFO_VERSION.Text <> "")
-        Finally
-            CType(GetType(F_DFCU).GetField("STE_SERIALPORT", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Reader), IDisposable).Dispose()
-        End Try
+        Dim Read_Settings As Action(Of String, String) = Sub(port, version)
+                                                             Ui(Clear)
+                                                             Dim Reader As F_DFCU = Ui(Function(f) New F_DFCU(port))
+                                                             Try
+                                                                 Reader.GetDeviceSettings()
+                                                                 WaitFor(Function(f) f.INFO_VERSION.Text <> "" AndAlso f.INFO_VERSION.Text.StartsWith(version))
+                                                             Finally
+                                                                 CType(GetType(F_DFCU).GetField("STE_SERIALPORT", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Reader), IDisposable).Dispose()
+                                                             End Try
+                                                         End Sub
+        ' A channel position out of range, which the parser refuses, then the settings.
+        Using Unit As New Scripted_Unit(Hear(2), Answer(&H24, 15, 3, 0, 30), Answer(Settings_Reply("_V6.5.4_")))
+            Read_Settings(Unit.Port, "V6.5.4")
+        End Using
+        Read_Settings(DFCU.DFCU_SERIAL_PORT, "")
         Dim Brought As String() = Ui(Header)
         Ui(Sub(f)
                Clear(f)
@@ -71,6 +78,22 @@ Public Class DeviceTests
                Assert.Equal(Header(f), Brought)
                Assert.All(Brought, Sub(s) Assert.NotEqual("", s))
            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Connect_asks_four_times_for_the_settings_and_else_closes_the_port()
+        On_Unit({Hear(9), Answer(&H24, 4)}, Sub() Ui(Sub(f)
+                                                          DFCU.GL_PROGRESSBAR = New DevComponents.DotNetBar.Controls.ProgressBarX
+                                                          DFCU.GL_PROGRESSTEXT = New DevComponents.DotNetBar.LabelX
+                                                          Assert.False(DFCU.Connect_FI())
+                                                          Assert.False(Program_Port.IsOpen)
+                                                          Assert.Equal("Unable To Establish Connection To FI6000", DFCU.GL_PROGRESSTEXT.Text)
+                                                      End Sub))
+        ' Settings only for the third retry.
+        On_Unit({Hear(9), Answer(&H24, 4), Hear(8), Answer(Settings_Reply("_V7.7.7_"))}, Sub() Ui(Sub(f)
+                                                                                                      Assert.True(DFCU.Connect_FI())
+                                                                                                      Assert.Equal("V7.7.7", f.INFO_VERSION.Text)
+                                                                                                  End Sub))
     End Sub
 
     <Fact>
@@ -140,11 +163,19 @@ Public Class DeviceTests
                Assert.Equal(ExpectedZones, Zone_Data(f))
                Assert.True(f.Enabled)
            End Sub)
+        Dim Zone_Reply As Byte() = New Byte() {&H24, 15, &H23, 10, 1, &H53, 0, &H7B}.Concat(Zones(3, 200)).Concat({&H7D}).ToArray
+        ' A task whose last bytes come late, then a channel of one set only.
+        On_Unit({Hear(3), Answer(&H24, 15, &H23, 1, 0, &H54, 0, 4, 1, 44, 5), "sleep 0.3", Answer(6, 7, 8, 0), Hear(3), Answer(Zone_Reply)},
+                Sub() Ui(Sub(f)
+                             f.ButtonX4.PerformClick()
+                             Assert.Equal({New Byte() {0, 4, 1, 44, 5, 6, 7, 8}}, Tasks(f))
+                             Assert.True(f.Enabled)
+                         End Sub))
     End Sub
 
     <Fact>
-    Public Sub With_no_unit_Upload_ends_after_one_message_and_the_dialog_stays_usable()
-        Dim Port As IO.Ports.SerialPort = GetType(DFCU).GetProperty("SERIAL_PORT", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    Public Sub Upload_ends_when_there_is_no_unit_or_it_stops_answering_and_the_dialog_stays_usable()
+        Dim Port As IO.Ports.SerialPort = Program_Port()
         Ui(Sub(f)
                f.SuperTabControl2.SelectedTabIndex = 0
                Port.Close()
@@ -162,6 +193,17 @@ Public Class DeviceTests
         Finally
             Ui(Sub(f) Port.Open())
         End Try
+        ' A unit that acknowledges Init_CFG_UD and then nothing.
+        On_Unit({Hear(2), Answer(&H24, 4)}, Sub()
+                                                Dim Dialog As save = Open_Dialog(Sub(f) f.ButtonX3.PerformClick(), Function(d) TypeOf d Is save)
+                                                Ui(Sub(f) f.BeginInvoke(New Action(Sub() Dialog.ButtonX1.PerformClick())))
+                                                WaitFor(Function(f) Dialog.ButtonX1.Enabled)
+                                                Ui(Sub(f)
+                                                       Assert.Equal("FI6000 Is Not Responding", Dialog.status.Text)
+                                                       Assert.Equal("Upload", Dialog.ButtonX1.Text)
+                                                       Dialog.Close()
+                                                   End Sub)
+                                            End Sub)
     End Sub
 
     <Fact>
@@ -194,5 +236,16 @@ Public Class DeviceTests
                Assert.True(f.Enabled)
                Assert.Equal(0, f.SuperTabControl2.SelectedTabIndex)
            End Sub)
+        ' Bootloader, one page, restart, then a unit that connects but sends no configuration.
+        Dim Small As String = TempFile(Text.Encoding.ASCII.GetBytes("_V3.0.0_"))
+        On_Unit({Hear(2), Answer(&H24, 4, &H24, 8), Hear(13), Answer(&H24, 4), Hear(2), Answer(&H24, 4), Hear(9), Answer(&H24, 4), Hear(2), Answer(Settings_Reply("_V3.0.0_"))},
+                Sub() Ui(Sub(f)
+                             f.SuperTabControl2.SelectedTabIndex = 2
+                             f.Select_Firmware(Small)
+                             f.BTN_UPDATE.PerformClick()
+                             Dim Status As Download_Status = Application.OpenForms.OfType(Of Download_Status).Single
+                             Assert.Equal("FI6000 Is Not Responding", Status.FI_INFO.Text)
+                             Status.ButtonX1.PerformClick()
+                         End Sub))
     End Sub
 End Class

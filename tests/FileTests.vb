@@ -18,7 +18,7 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub A_file_with_another_header_loads_nothing()
+    Public Sub A_file_with_another_header_loads_nothing_and_one_cut_short_loads_what_it_holds()
         Dim Name As String = TempFile(Text.Encoding.ASCII.GetBytes("NOT_A_CFGT" & ChrW(0)))
         Ui(Sub(f)
                Make_Configuration(f)
@@ -26,6 +26,13 @@ Public Class FileTests
                f.Unpack_Configuration(Name)
                Assert.Equal(Expected, Tasks(f))
                Assert.Equal(ExpectedZones, Zone_Data(f))
+           End Sub)
+        Dim Cut As String = TempFile(Text.Encoding.ASCII.GetBytes("FI6K_CFGT" & ChrW(0) & "Z" & ChrW(0) & "S" & ChrW(0)).Concat(Zones(5)).ToArray)
+        Dim Loading As IAsyncResult = Ui(Function(f) f.BeginInvoke(New Action(Sub() f.Unpack_Configuration(Cut))))
+        WaitFor(Function() Loading.IsCompleted)
+        Ui(Sub(f)
+               Assert.Empty(Tasks(f))
+               Assert.Equal(Zones(5), Channel(f, 0).ZONE_DATA.Skip(4).Take(32))
            End Sub)
     End Sub
 End Class

@@ -9,6 +9,9 @@ Public Class TaskTests
                Assert.Equal(New Byte() {Id, 0, 0, 0, 0, 0, 0, 0}, Row.Get_DATA)
                Row.ComboBoxEx1.SelectedIndex = 1
                Assert.Equal(New Byte() {Id, 1, 1, 1, 0, 0, 0, 0}, Row.Get_DATA)
+               ' A repeat of -1 goes out as the byte 255.
+               Row.TASK_PANEL.Controls.OfType(Of MR_CONTROL).Single(Function(c) Not c.IsDisposed).REPEAT_COUNT.Value = -1
+               Assert.Equal(New Byte() {Id, 1, 1, 1, 255, 0, 0, 0}, Row.Get_DATA)
                Row.ComboBoxEx1.SelectedIndex = 2
                Assert.Equal(New Byte() {Id, 2, 1, 1, 1, 1, 0, 0}, Row.Get_DATA)
                Row.ComboBoxEx1.SelectedIndex = 3
