@@ -468,7 +468,7 @@ Public Module DFCU
                 Dim ZONE_X As CH_CONFIG = MainF.CH_CONFIG_PANEL.Controls.Find("CH_ZCONFIG_" & PACKET_SENT - 1, True).First
                 PACKET.AddRange(ZONE_X.ZONE_DATA)
             End If
-            Dim TOTAL_LEN As UShort = NULL
+            Dim CSUM As UShort = NULL
             ' This is taken before the checksum is added, so it counts the 4 header bytes plus the
             ' payload, minus one. A 20-byte payload gives 23.
             Dim REAL_SIZE = PACKET.Count - 1
@@ -477,9 +477,9 @@ Public Module DFCU
             For Octet = 4 To PACKET.Count - 1
                 ' An XOR of bytes never exceeds 255, so the UShort always converts to one byte
                 ' when added.
-                TOTAL_LEN = TOTAL_LEN Xor PACKET(Octet)
+                CSUM = CSUM Xor PACKET(Octet)
             Next
-            PACKET.Add(TOTAL_LEN)
+            PACKET.Add(CSUM)
             ' The packet counter only moves on when the packet is acknowledged, so a packet that
             ' gets no reply is sent again, up to 4 times in all.
             If SP_WRITE_XT(PACKET.ToArray, DFCU_COMMANDS.DFCU_Acknowledged, 2, NULL, 200) Then
@@ -530,16 +530,16 @@ Public Module DFCU
                 Dim TASK_HEADER As Byte = &H23
                 Dim HEADER As Byte = SERIAL_PORT.ReadByte
                 If HEADER = TASK_HEADER Then 'Family !
-                    Dim TOTAL_BYTES As Integer = SERIAL_PORT.ReadByte 'Byte After The Header
-                    Dim CURRENTBYTE As Integer = NULL
+                    Dim RECORD_COUNT As Integer = SERIAL_PORT.ReadByte 'Byte After The Header
+                    Dim TASKS_READ As Integer = NULL
                     '0 Task Config || > 0 Zone Config
                     Dim ZONE_IDX As Integer = SERIAL_PORT.ReadByte
                     If ZONE_IDX = NULL Then
                         MainF.TASK_COUNTS = NULL
                         GL_PROGRESSTEXT.Text = "Downloading Tasks..."
-                        ' Here TOTAL_BYTES is the number of tasks. Bytes that do not start with 0x54
+                        ' Here RECORD_COUNT is the number of tasks. Bytes that do not start with 0x54
                         ' are skipped without being counted.
-                        While CURRENTBYTE < TOTAL_BYTES
+                        While TASKS_READ < RECORD_COUNT
                             If SERIAL_PORT.ReadByte = &H54 Then 'TASK
                                 Dim TASK_ID As Integer = SERIAL_PORT.ReadByte
                                 Dim TASK_TYPE As _Task_type = SERIAL_PORT.ReadByte
@@ -559,7 +559,7 @@ Public Module DFCU
                                     'Corrupted ,Re-Download
                                     Return "Data Corrupted"
                                 End Try
-                                CURRENTBYTE += 1
+                                TASKS_READ += 1
                             End If
                         End While
                     ElseIf ZONE_IDX < 25 Then 'Lesss Than 25 Is Confirmed A Zone

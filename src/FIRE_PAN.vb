@@ -31,7 +31,7 @@ Public Class F_DFCU
 		STE_SERIALPORT.Send(data, 0, data.Length)
 	End Sub
 	Sub GetTaskConfiguration()
-		' Index 0 asks for the channel list; unpacking it then requests index 1.
+		' Index 0 asks for the task list; unpacking it then requests index 1.
 		Dim data As Byte() = {Starting_Token, DFCU_COMMANDS.DFCU_Obtain_TaskCFG, 0}
 		STE_SERIALPORT.Send(data, 0, data.Length)
 	End Sub
@@ -214,25 +214,25 @@ Public Class F_DFCU
 
 
 		Dim datalen As Integer = 0
-		Dim ChannelNumber As Integer = 0
+		Dim RecordCount As Integer = 0
 		Dim Position As Integer = 0
-		ChannelNumber = data.ReadByte
+		RecordCount = data.ReadByte
 		Position = data.ReadByte
 
-		' Position 0 is the channel list. Each entry is a marker, 2 bytes, 6 bytes and a trailing
+		' Position 0 is the task list. Each entry is a marker, 2 bytes, 6 bytes and a trailing
 		' byte, 10 bytes in all. Without the marker, only that byte is consumed.
 		Select Case Position
 			Case 0
-				Dim zones As New List(Of Byte())
-				For i = 0 To ChannelNumber - 1
+				Dim tasks As New List(Of Byte())
+				For i = 0 To RecordCount - 1
 					If data.ReadByte() = &H54 Then
-						Dim temp(7) As Byte
-						temp(0) = data.ReadByte
-						temp(1) = data.ReadByte
-						data.Read(temp, 2, 6)
+						Dim task(7) As Byte
+						task(0) = data.ReadByte
+						task(1) = data.ReadByte
+						data.Read(task, 2, 6)
 						data.ReadByte()
 
-						zones.Add(temp)
+						tasks.Add(task)
 					End If
 				Next
 

@@ -41,7 +41,7 @@ Public Class MainF
     Public TASK_COUNTS As Integer = 0
     Public TASK_DB As New List(Of Byte())
 
-    Private Sub Form2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub MainF_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         My.Forms.fspalsh.Close()
     End Sub
     Public Sub Add_New_TASK()
@@ -306,7 +306,7 @@ Public Class MainF
         Me.Enabled = True
         SuperTabControl2.SelectedTabIndex = 0
     End Sub
-    Private Sub ButtonX2_Click(sender As Object, e As EventArgs) Handles BTN_UPDATE.Click
+    Private Sub BTN_UPDATE_Click(sender As Object, e As EventArgs) Handles BTN_UPDATE.Click
         Me.Enabled = False
 
         Dim d_stat As New Download_Status("Firmware Updater")
@@ -328,7 +328,7 @@ Public Class MainF
         d_stat.SET_CLOSE(AddressOf TME_ENABLE)
 
     End Sub
-    Private Sub INFO_VERSION_Click(sender As Object, e As EventArgs) Handles INFO_VERSION.TextChanged
+    Private Sub INFO_VERSION_TextChanged(sender As Object, e As EventArgs) Handles INFO_VERSION.TextChanged
         ' This copies the connected firmware version into the firmware tab label.
         FUW_CVERSION.Text = sender.text
 
@@ -417,7 +417,7 @@ Public Class MainF
         SpalshScrn.Show()
         GL_PROGRESSBAR = SpalshScrn.FI_PROGGRESS
         GL_PROGRESSTEXT = SpalshScrn.FI_INFO
-        Dim nf As New FIAutoDetect(AddressOf WriteLog, AddressOf DeviceFound)
+        Dim Detector As New FIAutoDetect(AddressOf WriteLog, AddressOf DeviceFound)
 
     End Sub
     Public Sub WriteLog(ByVal s As String)
@@ -437,25 +437,25 @@ Public Class MainF
 
                 If DFCU.Connect_FI() Then
 
-                    Dim x As String
+                    Dim CFG_RESULT As String
                     Try
-                        x = DFCU.Download_DEVICE_CFG()
+                        CFG_RESULT = DFCU.Download_DEVICE_CFG()
                     Catch ex As Exception
-                        x = "Disconnected !"
+                        CFG_RESULT = "Disconnected !"
                     End Try
 
 
                     ' Only the exact string "OK" counts as success. Any other text, including the
                     ' text caught from an exception, is shown on the splash progress bar as an
                     ' error.
-                    If x = "OK" Then
+                    If CFG_RESULT = "OK" Then
                         DFCU.SpalshScrn.Close()
                         Me.Show()
                         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
                     Else
                         DFCU.GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Error
                         DFCU.GL_PROGRESSBAR.Value = 100
-                        DFCU.GL_PROGRESSTEXT.Text = x
+                        DFCU.GL_PROGRESSTEXT.Text = CFG_RESULT
                         DFCU.SpalshScrn.BTN_CONT.Show()
                         DFCU.SpalshScrn.BTN_RETRY.Show()
                         System.Windows.Forms.Application.DoEvents()
@@ -484,22 +484,22 @@ Public Class MainF
 
         If DFCU.Connect_FI() Then
 
-            Dim x As String
+            Dim CFG_RESULT As String
             Try
-                x = DFCU.Download_DEVICE_CFG()
+                CFG_RESULT = DFCU.Download_DEVICE_CFG()
             Catch ex As Exception
-                x = "Disconnected !"
+                CFG_RESULT = "Disconnected !"
             End Try
 
 
-            If x = "OK" Then
+            If CFG_RESULT = "OK" Then
                 DFCU.SpalshScrn.Close()
                 Me.Show()
                 Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
             Else
                 DFCU.GL_PROGRESSBAR.ColorTable = eProgressBarItemColor.Error
                 DFCU.GL_PROGRESSBAR.Value = 100
-                DFCU.GL_PROGRESSTEXT.Text = x
+                DFCU.GL_PROGRESSTEXT.Text = CFG_RESULT
                 DFCU.SpalshScrn.BTN_CONT.Show()
                 DFCU.SpalshScrn.BTN_RETRY.Show()
                 System.Windows.Forms.Application.DoEvents()
