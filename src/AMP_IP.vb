@@ -484,9 +484,9 @@ Public Class AMP_IP
         sendout(1) = Category_Type.Message_Recorder
         sendout(2) = DestinationAddress
         sendout(3) = Category_Type.General
-        sendout(4) = &HFF
+        sendout(4) = Address_Type.Standard
         sendout(5) = 3
-        sendout(6) = &H40
+        sendout(6) = packet_lib.MR_CONTROL
         sendout(7) = MR_COMMANDS
         sendout(8) = DataX
         ' Data is MR_CONTROL (&H40), the recorder command and DataX.
@@ -525,31 +525,31 @@ Public Class AMP_IP
         End Using
     End Function
     ''' <summary>
-    ''' Returns the frame without sending it. The 2 is MR_TRIGGER_REQ in MRCOMMANDS.
+    ''' Returns the frame without sending it.
     ''' </summary>
     Public Function MR_TRIGGER(Target_Configure As Header, BTN_ID As Byte) As Byte()
         Using sendout As New MemoryStream
             sendout.Write(Target_Configure.AMPHeader, 0, Target_Configure.Length)
             sendout.WriteByte(3)
-            sendout.WriteByte(&H40)
-            sendout.WriteByte(2)
+            sendout.WriteByte(packet_lib.MR_CONTROL)
+            sendout.WriteByte(MRCOMMANDS.MR_TRIGGER_REQ)
             sendout.WriteByte(BTN_ID) 'Button ID
-            Dim checksum As Byte = &H40 Xor &H2 Xor BTN_ID
+            Dim checksum As Byte = packet_lib.MR_CONTROL Xor MRCOMMANDS.MR_TRIGGER_REQ Xor BTN_ID
             sendout.WriteByte(checksum)
             sendout.WriteByte(End_Packet)
             Return sendout.ToArray
         End Using
     End Function
     ''' <summary>
-    ''' Returns the frame without sending it. The 0 is MR_SYNC_REQ in MRCOMMANDS.
+    ''' Returns the frame without sending it.
     ''' </summary>
     Public Function MR_SYNC(Target_Configure As Header) As Byte()
         Using sendout As New MemoryStream
             sendout.Write(Target_Configure.AMPHeader, 0, Target_Configure.Length)
             sendout.WriteByte(2)
-            sendout.WriteByte(&H40)
-            sendout.WriteByte(0)
-            Dim checksum As Byte = &H40 Xor 0
+            sendout.WriteByte(packet_lib.MR_CONTROL)
+            sendout.WriteByte(MRCOMMANDS.MR_SYNC_REQ)
+            Dim checksum As Byte = packet_lib.MR_CONTROL Xor MRCOMMANDS.MR_SYNC_REQ
             sendout.WriteByte(checksum)
             sendout.WriteByte(End_Packet)
             Return sendout.ToArray
@@ -597,9 +597,7 @@ Public Class AMP_IP
         ' Each state advances with CState + 1, so the members of PStates must stay in wire order.
         Select Case CState
             Case PStates.ST_START_OF_PACKET
-                ' This matches the literal &H41, not start_packet, so changing start_packet alone
-                ' does not change what is accepted here.
-                If data = &H41 Then
+                If data = start_packet Then
                     datapacket = New MemoryStream()
                     datalength = 0
                     ' Resets the header to all-default fields so nothing carries over from an

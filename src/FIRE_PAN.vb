@@ -77,8 +77,8 @@ Public Class F_DFCU
 	End Sub
 
 	Private Sub FeedByte(ByVal data As Byte)
-		' &H24 starts a frame only while idle; inside a frame it is ordinary data.
-		If DFCU_Idle = True And data = &H24 Then
+		' The start token begins a frame only while idle; inside a frame it is ordinary data.
+		If DFCU_Idle = True And data = Starting_Token Then
 			DFCU_Idle = False
 			Proc_State = DFCU_COMMANDS.DFCU_NULL
 			Return

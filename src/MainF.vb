@@ -342,9 +342,9 @@ Public Class MainF
     Private Sub ButtonX7_Click(sender As Object, e As EventArgs) Handles ButtonX7.Click
         Dim rd As New List(Of Byte)
         Dim CMID As Byte = 38
-        ' The frame starts with the start token and 13, then two length bytes. The length bytes
-        ' are placeholders until every record is added.
-        rd.AddRange({DFCU.Starting_Token, 13, 0, 0})
+        ' The frame starts with the start token and Update_Settings, then two length bytes. The
+        ' length bytes are placeholders until every record is added.
+        rd.AddRange({DFCU.Starting_Token, DFCU.DFCU_COMMANDS.DFCU_Update_Settings, 0, 0})
 
 
         Dim chk_sum As Byte = Nothing
@@ -385,8 +385,8 @@ Public Class MainF
         ' payload gives 0 and 48.
         rd(2) = (rd.Count - 4) >> 8
         rd(3) = (rd.Count - 4) And 255
-        ' The checksum is the XOR of the payload bytes only. The token, the 13 and the length
-        ' bytes are left out.
+        ' The checksum is the XOR of the payload bytes only. The token, the command and the
+        ' length bytes are left out.
         For b = 4 To rd.Count - 1
             chk_sum = chk_sum Xor rd.Item(b)
         Next

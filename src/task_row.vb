@@ -31,27 +31,27 @@ Public Class task_row
         ComboBoxEx1.SelectedIndex = state
         ' Add any initialization after the InitializeComponent() call.
         Select Case state
-            Case 0
+            Case _Task_type.NONE
                 ITASK_TYPE = _Task_type.NONE
-            Case 1
+            Case _Task_type.MSG_TRIGGER
                 Dim MR = New MR_CONTROL(Data)
                 MR.Dock = DockStyle.Fill
                 TASK_PANEL.Controls.Add(MR)
                 ITASK_TYPE = _Task_type.MSG_TRIGGER
                 TASK_MAP = MR
-            Case 2
+            Case _Task_type.ZONE_TRIGGER
                 Dim ZS = New ZS_CONTROL(Data)
                 ZS.Dock = DockStyle.Fill
                 TASK_PANEL.Controls.Add(ZS)
                 ITASK_TYPE = _Task_type.ZONE_TRIGGER
                 TASK_MAP = ZS
-            Case 3
+            Case _Task_type.RELAY
                 Dim RELAY = New RELAY_CONTROL(Data)
                 RELAY.Dock = DockStyle.Fill
                 TASK_PANEL.Controls.Add(RELAY)
                 ITASK_TYPE = _Task_type.RELAY
                 TASK_MAP = RELAY
-            Case 4
+            Case _Task_type.DELAY
                 Dim DELAY = New DELAY_CONTROL(Data)
                 DELAY.Dock = DockStyle.Fill
                 TASK_PANEL.Controls.Add(DELAY)
@@ -80,10 +80,10 @@ Public Class task_row
         Next
         Select Case ComboBoxEx1.SelectedIndex
 
-            Case 0
+            Case _Task_type.NONE
                 ITASK_TYPE = _Task_type.NONE
 
-            Case 1
+            Case _Task_type.MSG_TRIGGER
                 ' Byte 0 is the task ID and byte 1 the type code, equal to the combo index. Relay
                 ' on TASK_ID 4 gives {4, 3, 1, 1, 0, 0, 0, 0}.
                 Dim DATA As Byte() = {TASK_ID, 1, 1, 1, 0, 0, 0, 0}
@@ -92,21 +92,21 @@ Public Class task_row
                 TASK_PANEL.Controls.Add(MR)
                 ITASK_TYPE = _Task_type.MSG_TRIGGER
                 TASK_MAP = MR
-            Case 2
+            Case _Task_type.ZONE_TRIGGER
                 Dim DATA As Byte() = {TASK_ID, 2, 1, 1, 1, 1, 0, 0}
                 Dim ZS = New ZS_CONTROL(DATA)
                 ZS.Dock = DockStyle.Fill
                 TASK_PANEL.Controls.Add(ZS)
                 ITASK_TYPE = _Task_type.ZONE_TRIGGER
                 TASK_MAP = ZS
-            Case 3
+            Case _Task_type.RELAY
                 Dim DATA As Byte() = {TASK_ID, 3, 1, 1, 0, 0, 0, 0}
                 Dim RELAY = New RELAY_CONTROL(DATA)
                 RELAY.Dock = DockStyle.Fill
                 TASK_PANEL.Controls.Add(RELAY)
                 ITASK_TYPE = _Task_type.RELAY
                 TASK_MAP = RELAY
-            Case 4
+            Case _Task_type.DELAY
                 Dim DATA As Byte() = {TASK_ID, 4, 0, 10, 0, 0, 0, 0}
                 Dim DELAY = New DELAY_CONTROL(DATA)
                 DELAY.Dock = DockStyle.Fill
