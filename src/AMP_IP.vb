@@ -135,8 +135,7 @@ Public Class AMP_IP
 
         Public Function AMPHeader() As Byte()
             ' Five bytes, in the order that Feed_Byte expects them. Length returns the same count.
-            Dim bytedata As Byte() = {start_packet, Destination_Category, Destination_Address, Source_Category, Source_Address}
-            Return bytedata
+            Return {start_packet, Destination_Category, Destination_Address, Source_Category, Source_Address}
         End Function
         Public ReadOnly Property Length As Integer
             Get
@@ -376,7 +375,7 @@ Public Class AMP_IP
         sendout(4) = Target_Configure.Source_Address
         sendout(5) = 2
         sendout(6) = Command
-        sendout(7) = CType(IO_Type, Byte)
+        sendout(7) = IO_Type
         sendout(8) = Command Xor IO_Type
         sendout(9) = End_Packet
         IO_Send(sendout, 0, sendout.Length)
@@ -390,13 +389,13 @@ Public Class AMP_IP
         sendout(4) = Target_Configure.Source_Address
         sendout(5) = 2
         sendout(6) = Command
-        sendout(7) = CType(IO_Type, Byte)
+        sendout(7) = IO_Type
         sendout(8) = Command Xor IO_Type
         sendout(9) = End_Packet
         ' The same buffer is reused for the second packet, and only bytes 7 and 8 are rewritten
         ' for it.
         IO_Send(sendout, 0, sendout.Length)
-        sendout(7) = CType(IO_Type2, Byte)
+        sendout(7) = IO_Type2
         sendout(8) = Command Xor IO_Type2
         IO_Send(sendout, 0, sendout.Length)
     End Sub
@@ -409,10 +408,10 @@ Public Class AMP_IP
         sendout(4) = Target_Configure.Source_Address
         sendout(5) = 3
         sendout(6) = Command
-        sendout(7) = CType(device, Byte)
+        sendout(7) = device
         sendout(8) = 1
         ' Checksum over the three data bytes Command, device and 1.
-        sendout(9) = CType(CType(Command, Byte) Xor CType(device, Byte) Xor 1, Byte)
+        sendout(9) = Command Xor device Xor 1
         sendout(10) = End_Packet
         IO_Send(sendout, 0, sendout.Length)
     End Sub
@@ -425,11 +424,11 @@ Public Class AMP_IP
         sendout(4) = Target_Configure.Source_Address
         sendout(5) = 4
         sendout(6) = Command
-        sendout(7) = CType(device, Byte)
+        sendout(7) = device
         sendout(8) = 1
-        ' Infor must be 0 to 255. CType to Byte throws OverflowException outside that range.
-        sendout(9) = CType(Infor, Byte)
-        sendout(10) = CType(CType(Command, Byte) Xor CType(device, Byte) Xor 1 Xor Infor, Byte)
+        ' Infor must be 0 to 255. The conversion to Byte throws OverflowException outside that range.
+        sendout(9) = Infor
+        sendout(10) = Command Xor device Xor 1 Xor Infor
         sendout(11) = End_Packet
         IO_Send(sendout, 0, sendout.Length)
     End Sub
@@ -447,8 +446,8 @@ Public Class AMP_IP
         sendout(3) = Target_Configure.Source_Category
         sendout(4) = Target_Configure.Source_Address
         sendout(6) = Command
-        sendout(7) = CType(Remote_mic_type, Byte)
-        sendout(8) = CType(Priority, Byte)
+        sendout(7) = Remote_mic_type
+        sendout(8) = Priority
         Dim zones_data As Byte() = Binary_To_Bytes(zonestate, zonestate.Length)
         ' Frame size is 5 header bytes, the length byte, 3 bytes for command, mic type and
         ' priority, the zone bytes, the checksum and the end byte, giving 11 plus the number of
@@ -458,7 +457,7 @@ Public Class AMP_IP
         'Calc Checksum
         Dim checksum As Byte = 0
         For Each item As Byte In zones_data
-            checksum = CType(CType(checksum, Byte) Xor item, Byte)
+            checksum = checksum Xor item
         Next
         ' The command is XORed with the mic type, the priority and the XOR of the zone bytes.
         sendout(sendout.Length - 2) = Command Xor Remote_mic_type Xor Priority Xor checksum
@@ -490,8 +489,7 @@ Public Class AMP_IP
         sendout(7) = MR_COMMANDS
         sendout(8) = DataX
         ' Data is MR_CONTROL (&H40), the recorder command and DataX.
-        Dim CheckSum As Byte = sendout(6) Xor sendout(7) Xor sendout(8)
-        sendout(9) = CheckSum
+        sendout(9) = sendout(6) Xor sendout(7) Xor sendout(8)
         sendout(10) = End_Packet
         IO_Send.Invoke(sendout, 0, sendout.Length) 'tcp/Serial only
 
@@ -517,7 +515,7 @@ Public Class AMP_IP
             ' Starts from the command byte so that the checksum covers every data byte.
             Dim checksum As Byte = Packet_Type.Remote_Setting
             For n As Integer = 0 To Setting_Data.Length - 1
-                checksum = CType(checksum Xor Setting_Data(n), Byte)
+                checksum = checksum Xor Setting_Data(n)
             Next
             sendout.WriteByte(checksum)
             sendout.WriteByte(End_Packet)
@@ -641,7 +639,7 @@ Public Class AMP_IP
                 Dim rChecksum As Byte = 0
                 datapacket.Position = 0
                 For i As Integer = 0 To datalength - 1
-                    rChecksum = CType(rChecksum Xor datapacket.ReadByte, Byte)
+                    rChecksum = rChecksum Xor datapacket.ReadByte
                 Next
                 If checksum = rChecksum Then
                     CState = CState + 1
@@ -669,8 +667,7 @@ Public Class AMP_IP
         If Packet_Data Is Nothing OrElse Packet_Data.Length < 1 Then
             Return
         End If
-        Dim command As packet_lib
-        command = CType(Packet_Data(0), packet_lib)
+        Dim command As packet_lib = Packet_Data(0)
         Select Case command
             Case packet_lib.Bus_Is_Busy, packet_lib.Bus_Is_Released
             Case packet_lib.Siren_Enable, packet_lib.Siren_Disable, packet_lib.Emergency_Enable, packet_lib.Emergency_Disable, packet_lib.Emergency_Messaging_Enable, packet_lib.Emergency_Messaging_Disable
@@ -716,20 +713,11 @@ Public Class AMP_IP
         End If
         Dim last_byte As Integer = (zones \ 8) - 1
         Dim bytes As Byte() = New Byte(last_byte) {}
-        Dim zone_char As String = Chr(4 + last_byte)
 
-        Dim zText1 As Boolean()
-        Dim load As Integer
         Dim ctr_bit As Integer
 
-        ReDim zText1(zones - 1)
-        For x As Integer = 0 To zText1.Length - 1
-            zText1(x) = binary(x)
-        Next
-        load = 1
-        ctr_bit = 1
         For x As Integer = 0 To zones - 1
-            If zText1(x) = False Then
+            If binary(x) = False Then
                 If (x Mod 8) = 0 Then
                     ctr_bit = &HFE
                 Else
@@ -751,11 +739,11 @@ Public Class AMP_IP
     ''' Data needs at least three bytes: command, mic type and priority, followed by the zone bytes.
     ''' </summary>
     Private Sub Zone_Watcher(Data As Byte(), source As Header, Optional ByVal COMBOX_IP As String = "NULL")
-        remote_mictype = CType(Data(1), Remote_Mic_Type)
-        priority = CType(Data(2), Integer)
+        remote_mictype = Data(1)
+        priority = Data(2)
         Dim byte_array As Integer() = New Integer(Data.Length - 4) {}
         For index As Integer = 0 To byte_array.Length - 1
-            byte_array(index) = CType(Data(index + 3), Integer)
+            byte_array(index) = Data(index + 3)
         Next
 
         ' Sized one byte's worth (eight entries) larger than the zone bytes received.
@@ -766,7 +754,7 @@ Public Class AMP_IP
             ' example, 5 becomes "10100000", meaning zones 0 and 2 are on.
             Dim binary As Char() = Reverse(Convert.ToString(item, 2).PadLeft(8, "0"c))
 
-            Call binary.ToArray.CopyTo(Zone_Property, Zone_Index)
+            binary.CopyTo(Zone_Property, Zone_Index)
             Zone_Index += 8
         Next
         For n As Integer = 0 To Zone_Property.Length - 1
@@ -792,7 +780,7 @@ Public Class AMP_IP
         If data Is Nothing OrElse data.Length < 2 Then
             Return
         End If
-        Select Case CType(data(1), Category_Type)
+        Select Case data(1)
             Case Category_Type.Power_Amplifier
                 Read_Power_Amplifier(data, headerdata)
             Case Category_Type.Dongle_PMX_6500
@@ -829,7 +817,7 @@ Public Class AMP_IP
         mr.Volume = data(12)
         mr.Bass = data(13)
         mr.Treble = data(14)
-        mr.DISKSTATE = CType(data(15), Int32)
+        mr.DISKSTATE = data(15)
         DataParsed(headerdata, Category_Type.Message_Recorder, mr)
 
     End Sub
@@ -894,15 +882,15 @@ Public Class AMP_IP
         PA.Address = data(21)
         ' Raw device values are one-based. For bass and treble, raw 1 becomes -12 and raw 7
         ' becomes 0.
-        PA.Volume = CType(data(22) - 1, Integer)
+        PA.Volume = data(22) - 1
         PA.Bass = IntToDB(data(23) - 1)
         PA.Treble = IntToDB(data(24) - 1)
         Array.Copy(data, 25, Temparray, 0, 4)
         PA.Temperature = New String(System.Text.Encoding.ASCII.GetChars(Temparray))
         Array.Copy(data, 29, PA.Main_Voltage, 0, 4)
         Array.Copy(data, 33, PA.V15_Voltage, 0, 4)
-        PA.Input_Signal = CType(data(37), Integer)
-        PA.Output_Signal = CType(data(38), Integer)
+        PA.Input_Signal = data(37)
+        PA.Output_Signal = data(38)
         ' Any non-zero byte means Auto.
         PA.Fan_Mode = IIf(data(39) <> 0, "Auto", "Manual")
         ' Bytes 0 to 2 map to FanSpeedStr. Any other value is shown as its number.
@@ -911,10 +899,10 @@ Public Class AMP_IP
         Else
             PA.Fan_Speed = CStr(data(40))
         End If
-        PA.Auto_Test = CType(data(41), Integer)
-        PA.Amplifier_Failure = CType(data(42), Integer)
-        PA.Change_over = CType(data(43), Integer)
-        PA.Standby = CType(data(44), Integer)
+        PA.Auto_Test = data(41)
+        PA.Amplifier_Failure = data(42)
+        PA.Change_over = data(43)
+        PA.Standby = data(44)
 
 
         DataParsed(headerdata, Category_Type.Power_Amplifier, PA)
@@ -936,8 +924,8 @@ Public Class AMP_IP
         charger.Device_ID = System.Text.Encoding.ASCII.GetString(data, 3, 6)
         charger.Firmware_Version = System.Text.Encoding.ASCII.GetString(data, 9, 4)
         charger.Device_Name = System.Text.Encoding.ASCII.GetString(data, 13, 8)
-        charger.Address = CType(data(21), Integer)
-        charger.DeviceState = CType(data(24), Battery_Charger_States)
+        charger.Address = data(21)
+        charger.DeviceState = data(24)
         Dim buffer(4) As Char
 
         Array.Copy(data, 25, buffer, 0, 4)
@@ -970,7 +958,6 @@ Public Class AMP_IP
         End If
 
         Dim PTiming As New MemoryStream(datapacket)
-        Dim Loaded As Integer = 0
 
         Dim pt_state As New PT1801
         Dim buffer(100) As Byte

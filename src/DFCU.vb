@@ -242,8 +242,7 @@ Public Module DFCU
             SERIAL_PORT.WriteTimeout = 3000
             SERIAL_PORT.Open()
             GL_PROGRESSTEXT.Text = "Connecting Via Serial Port " + SERIAL_PORT.PortName
-            Dim GENERAL_TIMER As New Stopwatch, OTHER_TIMER As New Stopwatch
-            GENERAL_TIMER.Start()
+            Dim OTHER_TIMER As New Stopwatch
             ' The flag is cleared so that a success left over from an earlier connect is not
             ' counted.
             DFCU_PORT_OPENED = False
@@ -343,7 +342,6 @@ Public Module DFCU
         Dim PAGE_SIZE As Integer = 512
         Dim CurrentPOS As Integer = 0
         'Truncate into PAGE_SIZE
-        Dim TRANSFER_ERROR As Boolean = False
         Dim BYTES_TO_READ As Integer = PAGE_SIZE
         Dim CONTINUE_TRANSFER As Boolean = True
         While CONTINUE_TRANSFER

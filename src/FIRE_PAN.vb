@@ -36,7 +36,6 @@ Public Class F_DFCU
 		STE_SERIALPORT.Send(data, 0, data.Length)
 	End Sub
 	Private Sub OnData(ByVal data As Byte())
-		Dim i As Integer
 		For i = 0 To data.Length - 1
 			' A frame the parser refuses is dropped, and the next start token begins a new one.
 			Try
@@ -213,11 +212,8 @@ Public Class F_DFCU
 	Private Sub UNPACK_TASK_CONFIGURATION(ByVal data As MemoryStream)
 
 
-		Dim datalen As Integer = 0
-		Dim RecordCount As Integer = 0
-		Dim Position As Integer = 0
-		RecordCount = data.ReadByte
-		Position = data.ReadByte
+		Dim RecordCount As Integer = data.ReadByte
+		Dim Position As Integer = data.ReadByte
 
 		' Position 0 is the task list. Each entry is a marker, 2 bytes, 6 bytes and a trailing
 		' byte, 10 bytes in all. Without the marker, only that byte is consumed.
@@ -246,14 +242,12 @@ Public Class F_DFCU
 
 					.ChannelNumber = Position - 1
 					For i = 0 To 9 'the indexing is from 0..9
-						Dim A = data.ReadByte
-						If A = &H53 Then
+						If data.ReadByte = &H53 Then
 							Dim ID As Byte = data.ReadByte
-							Dim B = data.ReadByte
-							If B = &H7B Then
+							If data.ReadByte = &H7B Then
 								' ID indexes the 10 sets, so it must be 0 to 9 or this throws.
 								data.Read(.Sets(ID).Zones, 0, 32)
-								Dim c As Byte = data.ReadByte 'skip }
+								data.ReadByte() 'skip }
 							End If
 						End If
 
@@ -294,7 +288,6 @@ Public Class SerialInterface
 			Return
 		End Try
 		SerialPort.BaudRate = 19200
-		SerialPort.ReadTimeout = 3000
 		' ISO-8859-1 maps bytes 0 to 255 one to one. Reads here use BaseStream bytes anyway.
 		SerialPort.Encoding = System.Text.Encoding.GetEncoding(28591)
 		SerialPort.ReadTimeout = 3000

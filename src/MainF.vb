@@ -112,7 +112,6 @@ Public Class MainF
     Public Sub Load_Local_CFG()
         DFCU_PNAME.Text = DFCU_PORT_NAME
         Me.Add_Task_PANEL1.Visible = True
-        Dim za As Integer = SystemInformation.VerticalScrollBarWidth() 'to get scroll bar width 
         Dim ch_index As Integer = 0
         For row = 0 To 2
             For col = 0 To 7
@@ -175,15 +174,12 @@ Public Class MainF
     Dim DTO As New Stopwatch
     Public Sub Unpack_Configuration(Filename As String)
         Dim CFG_STRM As New FileStream(Filename, FileMode.Open)
-        Dim ch_index As Integer = 0
 
 
         Dim hdr_cmp(7) As Byte
         CFG_STRM.Read(hdr_cmp, 0, 8)
         ' If the header does not match, nothing is loaded.
-        If Not hdr_cmp.SequenceEqual(FI_CFG_HEADER) Then
-            Dim ers As Integer = 9
-        Else
+        If hdr_cmp.SequenceEqual(FI_CFG_HEADER) Then
             TASK_PANEL.Controls.Clear()
             TASK_COUNTS = 0
 

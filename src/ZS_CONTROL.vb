@@ -38,7 +38,7 @@ Public Class ZS_CONTROL
     Private Sub VAL_ADDRESS_ValueChanged(sender As Object, e As EventArgs) Handles VAL_TRIGSTATE.ValueChanged, VAL_PRIORITY.ValueChanged, Set_NO.ValueChanged, VAL_ADDRESS.ValueChanged, VAL_ADD_TYPE.SelectedIndexChanged
         If sender Is VAL_ADD_TYPE Then
             If sender.SelectedIndex = 0 Then
-                ZS_DATA(Set_NO.Tag) = CByte(Set_NO.Value)
+                ZS_DATA(Set_NO.Tag) = Set_NO.Value
                 LBL_X.Show()
                 Set_NO.Show()
             Else
@@ -48,9 +48,9 @@ Public Class ZS_CONTROL
             End If
 
         ElseIf sender Is VAL_TRIGSTATE Or sender Is Set_NO Then
-            ZS_DATA(CInt(sender.tag)) = CByte(sender.value)
+            ZS_DATA(sender.tag) = sender.value
         Else
-            ZS_DATA(CInt(sender.tag)) = CByte(sender.value - 1)
+            ZS_DATA(sender.tag) = sender.value - 1
         End If
     End Sub
 End Class

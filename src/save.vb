@@ -10,7 +10,7 @@ Public Class save
             Me.Dispose()
             Exit Sub
         End If
-        Call DFCU_UPLOAD_CONFIGURATION(ProgressBarX1, status, sender)
+        DFCU_UPLOAD_CONFIGURATION(ProgressBarX1, status, sender)
     End Sub
 
     Private Sub save_Load(sender As Object, e As EventArgs) Handles Me.Load
